@@ -91,6 +91,8 @@ Public Class frmGetWeight
 
 #Region "<DTotValue>"
     Private _DTotValue As Decimal
+    ' Mono's Binding refreshes txtTotValue from this event, not from PropertyChanged.
+    Public Event DTotValueChanged As EventHandler
     Public Property DTotValue As Decimal
         Get
             Return _DTotValue
@@ -100,6 +102,7 @@ Public Class frmGetWeight
             ' customer display.
             _DTotValue = value
             RaiseEvent PropertyChanged(Me, New PropertyChangedEventArgs("DTotValue"))
+            RaiseEvent DTotValueChanged(Me, EventArgs.Empty)
             If oCDPlugin IsNot Nothing Then
                 Me.oCDPlugin.DisplayPOSEvent(enumCDMessageType.GetWeight, Me)
             End If
