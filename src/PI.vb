@@ -47,6 +47,7 @@ Public Class PI
                 ' plugin as the load did.
                 oEventSetting.SettingAction = J2BasePI.PluginSettingsEventArgs.enumSettingAction.SaveSetting
                 RaiseSettingAction(oEventSetting)
+                _Settings = oPluginSettings
             End If
         End If
     End Sub
@@ -145,7 +146,7 @@ Public Class PI
     Friend _Settings As clsPluginSettings = Nothing
     Private Sub GetSettings()
         ' Settings are loaded from the host once and cached, so later reads of Enabled and
-        ' SortOrder do not raise SettingsAction again.
+        ' SortOrder do not raise SettingsAction again; EditSettings replaces the cache when it saves.
         If _Settings Is Nothing Then
             Dim oEventSetting As New J2BasePI.PluginSettingsEventArgs With {.SettingAction = J2BasePI.PluginSettingsEventArgs.enumSettingAction.LoadSetting, .Plugin = Me, .SettingName = "General"}
             RaiseSettingAction(oEventSetting)

@@ -33,7 +33,7 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
-    Public Sub EditSettingsSavesTheEditedGeneralSettingOnlyWhenCancelIsCleared()
+    Public Sub EditSettingsSavesAndUsesTheEditedGeneralSettingOnlyWhenCancelIsCleared()
         Stored("General") = "<clsPluginSettings><Enabled>true</Enabled><SortOrder>1</SortOrder></clsPluginSettings>"
         Dim bOK As Boolean = False
         AddHandler oPI.PropertyGridSettings,
@@ -42,13 +42,16 @@ Public Class SettingsTests
                 DirectCast(sender, clsPluginSettings).SortOrder = 9
                 e.Cancel = Not bOK
             End Sub
+        Assert.Equal(CByte(1), oPI.SortOrder)
 
         oPI.EditSettings()
-        Assert.Equal({"LoadSetting General"}, Actions)
+        Assert.Equal({"LoadSetting General", "LoadSetting General"}, Actions)
+        Assert.Equal(CByte(1), oPI.SortOrder)
 
         bOK = True
         oPI.EditSettings()
-        Assert.Equal({"LoadSetting General", "LoadSetting General", "SaveSetting General"}, Actions)
+        Assert.Equal({"LoadSetting General", "LoadSetting General", "LoadSetting General", "SaveSetting General"}, Actions)
+        Assert.Equal(CByte(9), oPI.SortOrder)
         Dim oSaved As clsPluginSettings = clsPluginSettings.DeserializeFromXML(Stored("General"))
         Assert.True(oSaved.Enabled)
         Assert.Equal(CByte(9), oSaved.SortOrder)
