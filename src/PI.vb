@@ -13,6 +13,7 @@ Public Class PI
         GetWeight = Nothing
         Dim oFrmGetWeight As New frmGetWeight With {.ItemDesc = ItemDesc, .DUnitPrice = UnitPrice, .oTransaction = oTransaction, .oCDPlugin = oCDPlugin}
         If oFrmGetWeight.ShowDialog = DialogResult.OK Then GetWeight = CDec(oFrmGetWeight.DWeight)
+        oFrmGetWeight.Dispose()
     End Function
     Public Event PropertyGridSettings(sender As Object, e As CancelEventArgs) Implements J2BasePI.iJ2BaseSettingsPI.PropertyGridSettings
     Public Event SettingsAction(sender As J2BasePI.iJ2BasePI, ByRef e As J2BasePI.PluginSettingsEventArgs) Implements J2BasePI.iJ2BasePI.SettingsAction
