@@ -31,16 +31,20 @@ Public Class GetWeightTests
     End Function
 
     <Fact>
-    Public Sub DoneReturnsTheKeyedWeightAndTheTotalFollowsIt()
+    Public Sub DoneReturnsTheKeyedWeightTheTotalFollowsItAndAnEmptiedBoxKeepsBoth()
         Dim sTotal As String = Nothing
+        Dim sTotalWhenEmptied As String = Nothing
         Dim dWeight As Decimal? = GetWeight("Bananas", 4D,
             Sub(f)
                 Find(f, "txtWeight").Text = "1.250"
                 sTotal = f.TotValue
+                Find(f, "txtWeight").Text = ""
+                sTotalWhenEmptied = f.TotValue
                 f.AcceptButton.PerformClick()
             End Sub)
         Assert.Equal(1.25D, dWeight)
         Assert.Equal("5.00", sTotal)
+        Assert.Equal("5.00", sTotalWhenEmptied)
         Assert.Equal({"GetWeight Bananas", "GetWeight Bananas", "SetToItemDesc"}, Events)
     End Sub
 
@@ -53,20 +57,6 @@ Public Class GetWeightTests
             End Sub)
         Assert.Null(dWeight)
         Assert.Equal("SetToItemDesc", Events.Last)
-    End Sub
-
-    <Fact>
-    Public Sub AnEmptiedWeightBoxKeepsTheLastWeightAndTotal()
-        Dim sTotal As String = Nothing
-        Dim dWeight As Decimal? = GetWeight("Bananas", 4D,
-            Sub(f)
-                Find(f, "txtWeight").Text = "1.250"
-                Find(f, "txtWeight").Text = ""
-                sTotal = f.TotValue
-                f.AcceptButton.PerformClick()
-            End Sub)
-        Assert.Equal(1.25D, dWeight)
-        Assert.Equal("5.00", sTotal)
     End Sub
 
     <Fact>
