@@ -26,12 +26,12 @@ Public Class frmGetWeight
     ''' set. With neither, only the weight entry stays visible.
     ''' </summary>
     Private Sub SetTextVisibility()
-        Dim bHide As Boolean = Me.DUnitPrice <> 0 Or Me.ItemDesc <> ""
-        txtItemDescription.Visible = bHide
-        lblKgAt.Visible = bHide
-        txtUnitPrice.Visible = bHide
-        lblEqual.Visible = bHide
-        txtTotValue.Visible = bHide
+        Dim bShow As Boolean = Me.DUnitPrice <> 0 Or Me.ItemDesc <> ""
+        txtItemDescription.Visible = bShow
+        lblKgAt.Visible = bShow
+        txtUnitPrice.Visible = bShow
+        lblEqual.Visible = bShow
+        txtTotValue.Visible = bShow
     End Sub
 #End Region
 
