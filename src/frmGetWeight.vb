@@ -158,9 +158,9 @@ Public Class frmGetWeight
     ''' </summary>
     Private Sub txtWeight_TextChanged(sender As Object, e As EventArgs) Handles txtWeight.TextChanged
 
-        Dim dba As Double = 0
-        If Double.TryParse(Me.txtWeight.Text, dba) Then
-            Me.DWeight = dba
+        Dim dblWeight As Double = 0
+        If Double.TryParse(Me.txtWeight.Text, dblWeight) Then
+            Me.DWeight = dblWeight
         End If
 
 
