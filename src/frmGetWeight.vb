@@ -113,7 +113,7 @@ Public Class frmGetWeight
     ''' Multiplies in Double and converts the result to Decimal, e.g. 1.250 kg at 4.00 gives 5.00.
     ''' </summary>
     Private Sub CalculateTotValue()
-        Me.DTotValue = Me.DWeight * Decimal.ToDouble(Me.DUnitPrice)
+        Me.DTotValue = Me.DWeight * Me.DUnitPrice
     End Sub
 #End Region
 
